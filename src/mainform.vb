@@ -155,8 +155,8 @@ Partial Public Class mainform
             ' Membaca data terenkripsi dari file log
             Dim encryptedData As String = File.ReadAllText(filePath)
 
-            ' Dekripsi data terenkripsi menggunakan fungsi Decrypt
-            Dim decryptedData As String = Decrypt(encryptedData, encryptionKey)
+            ' Dekripsi data terenkripsi menggunakan fungsi Decryptlama
+            Dim decryptedData As String = Decryptlama(encryptedData, encryptionKey)
 
             ' Parsing data yang telah didekripsi
             Dim dataArray() As String = decryptedData.Split("#"c)
@@ -182,13 +182,32 @@ Partial Public Class mainform
         Next
         Return s
     End Function
+    Public Shared Function Encryptlama(ByVal plainTxt As String, ByVal key As String)
+        Dim s As String = ""
+        For i = 1 To plainTxt.Length()
+            Dim cipher As Integer = AscW(GetChar(plainTxt, i)) + AscW(GetChar(key, i Mod key.Length() + 1))
+            s &= ChrW(cipher)
+        Next
+        Return s
+    End Function
+    Public Sub SaveDataToEncryptedLog(ByVal token As String) 'simpan token ke logger
+        File.WriteAllText(filePath, Encryptlama(token & "#aks", encryptionKey))
+    End Sub
     Public Sub buka() 'tampilkan data dari logger
         On Error Resume Next
         Call LoadDataFromEncryptedLog()
     End Sub
 
 
-    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub Form1_Load(sender As Object, e As EventArgs)
+        AddHandler LauncherDialog.Download, AddressOf LauncherDialog_Download
+        PromptFactory.PromptServiceCreator = AddressOf PromptServiceCreator
+        Call buka()
+        GeckoWebBrowser1.Navigate(TextBox5.Text & "/welcomescreenqwerty2ol6")
+        tmr.Enabled = True
+    End Sub
+
+    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
         If e.KeyCode = Keys.Enter Then
             GeckoWebBrowser1.Navigate(TextBox1.Text)
         End If
@@ -314,7 +333,7 @@ Partial Public Class mainform
             TextBox6.Text = "Halaman Login System UKS"
         End If
     End Sub
-    Private Sub TextBox8_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox8_TextChanged(sender As Object, e As EventArgs) Handles TextBox8.TextChanged
         On Error Resume Next
         Dim teks As String = TextBox8.Text
         hasilnya = Split(teks, "|")

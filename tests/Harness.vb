@@ -1,0 +1,138 @@
+Imports System.IO
+Imports System.Net
+Imports System.Reflection
+Imports System.Threading
+Imports Gecko
+
+' The program's forms live on a UI thread with its own message loop, as in the program; the
+' tests call into that thread and wait for what the form's timers and handlers do.
+Public Class UiThread
+    Private ui As SynchronizationContext
+    Private current As mainform
+
+    Public Sub New()
+        Dim ready As New ManualResetEventSlim()
+        Dim t As New Thread(Sub()
+                                ui = New WindowsFormsSynchronizationContext()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        ready.Wait()
+    End Sub
+
+    Public Function Run(Of T)(f As Func(Of T)) As T
+        Dim result As T
+        ui.Send(Sub(state) result = f(), Nothing)
+        Return result
+    End Function
+
+    Public Sub Run(a As Action)
+        ui.Send(Sub(state) a(), Nothing)
+    End Sub
+
+    ' For what waits on a modal dialog
+    Public Sub Post(a As Action)
+        ui.Post(Sub(state) a(), Nothing)
+    End Sub
+
+    Public Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 20)
+        Dim deadline = DateTime.Now.AddSeconds(seconds)
+        Do Until Run(condition)
+            If DateTime.Now > deadline Then Throw New TimeoutException("condition not met in " & seconds & " s")
+            Thread.Sleep(100)
+        Loop
+    End Sub
+
+    ' A new mainform as the program starts it: ak.log names the server (none: no ak.log), then the
+    ' form is shown and its Load runs. The seat starts logged out.
+    Public Function Open(server As CbtServer) As mainform
+        Harness.Server.Seat("title=Halaman Login System UKS")
+        Return Run(Function()
+                       If current IsNot Nothing Then Retire(current)
+                       For Each f In Shown()
+                           If f.Modal Then f.Close() Else f.Hide()
+                       Next
+                       GetType(LauncherDialog).GetField("DownloadEvent", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+                       Dim form = Global.ByNorlenoSync.My.MyProject.Forms.mainform
+                       File.Delete("ak.log")
+                       If server IsNot Nothing Then form.SaveDataToEncryptedLog(server.Token)
+                       form.Show()
+                       current = form
+                       Return form
+                   End Function)
+    End Function
+
+    ' mainform's designer disposes not its timers, so a form that a test leaves is stopped here
+    Public Sub Retire(form As mainform)
+        Run(Sub()
+                For Each t In {form.tmr, form.Timer1, form.Timer2, form.Timer3}
+                    t.Dispose()
+                Next
+                form.Dispose()
+            End Sub)
+    End Sub
+
+    ' The visible forms of this thread, dialogs included
+    Public Function Shown() As Form()
+        Return Run(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) Not f.InvokeRequired AndAlso f.Visible).ToArray())
+    End Function
+
+    ' Answers a modal dialog of this thread: clicks its button
+    Public Sub Answer(dialogTitle As String, button As String)
+        WaitFor(Function() Shown().Any(Function(f) f.Text = dialogTitle))
+        Run(Sub() Shown().First(Function(f) f.Text = dialogTitle).Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick())
+    End Sub
+End Class
+
+' The CBT stand-in server of stubs/, run as its own process from the tests' working folder.
+Public Class CbtServer
+    Public Shared ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "bynorlenosync-tests")
+    Public ReadOnly Port As Integer
+    Public ReadOnly Process As Process
+
+    Shared Sub New()
+        Directory.CreateDirectory(Folder)
+        Environment.CurrentDirectory = Folder
+    End Sub
+
+    Public Sub New()
+        Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Port = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+        Dim info As New ProcessStartInfo("mono", """" & Path.Combine(Path.GetDirectoryName(GetType(CbtServer).Assembly.Location), "CbtServer.exe") & """ " & Port) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Folder}
+        Process = Process.Start(info)
+        Process.BeginOutputReadLine()
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not Process.HasExited Then Process.Kill()
+        Dim deadline = DateTime.Now.AddSeconds(20)
+        Do
+            Try
+                Seat("title=Halaman Login System UKS")
+                Exit Do
+            Catch ex As WebException When DateTime.Now < deadline
+                Thread.Sleep(100)
+            End Try
+        Loop
+    End Sub
+
+    Public ReadOnly Property Token As String
+        Get
+            Return "sekolah@127.0.0.1:" & Port
+        End Get
+    End Property
+
+    Public Function Seat(query As String) As String
+        Using client As New WebClient()
+            Return client.DownloadString("http://127.0.0.1:" & Port & "/seat?" & query)
+        End Using
+    End Function
+End Class
+
+Public Module Harness
+    Public ReadOnly Ui As New UiThread()
+    Public ReadOnly Server As New CbtServer()
+End Module
