@@ -3,7 +3,9 @@
 # display $DISPLAY, both in the working folder run/, which keeps ak.log. The server stops with the program.
 set -e
 cd "$(dirname "$0")"
+[ -f stubs/user32/libuser32.so ] || gcc -shared -fPIC -O2 -o stubs/user32/libuser32.so stubs/user32/user32.c -lX11
 dotnet build -v q -nologo src/ByNorlenoSync.vbproj
+export PATH="$PWD/stubs/bin:$PATH"
 dotnet build -v q -nologo stubs/CbtServer/CbtServer.vbproj
 mkdir -p run
 cd run

@@ -7,13 +7,16 @@ Imports Gecko
 ' The program's forms live on a UI thread with its own message loop, as in the program; the
 ' tests call into that thread and wait for what the form's timers and handlers do.
 Public Class UiThread
-    Private ui As SynchronizationContext
+    Private marshal As Control
     Private current As mainform
+    ' The notice of "Matikan Server", whose answer ends the program
+    Public Const EndingNotice As String = "Informasi #EOF Developer"
 
     Public Sub New()
         Dim ready As New ManualResetEventSlim()
         Dim t As New Thread(Sub()
-                                ui = New WindowsFormsSynchronizationContext()
+                                marshal = New Control()
+                                marshal.CreateControl()
                                 ready.Set()
                                 Application.Run()
                             End Sub)
@@ -24,18 +27,16 @@ Public Class UiThread
     End Sub
 
     Public Function Run(Of T)(f As Func(Of T)) As T
-        Dim result As T
-        ui.Send(Sub(state) result = f(), Nothing)
-        Return result
+        Return CType(marshal.Invoke(f), T)
     End Function
 
     Public Sub Run(a As Action)
-        ui.Send(Sub(state) a(), Nothing)
+        marshal.Invoke(a)
     End Sub
 
     ' For what waits on a modal dialog
     Public Sub Post(a As Action)
-        ui.Post(Sub(state) a(), Nothing)
+        marshal.BeginInvoke(a)
     End Sub
 
     Public Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 20)
@@ -51,8 +52,8 @@ Public Class UiThread
     Public Function Open(server As CbtServer) As mainform
         Harness.Server.Seat("title=Halaman Login System UKS")
         Return Run(Function()
-                       If current IsNot Nothing Then Retire(current)
-                       For Each f In Shown()
+                       If current IsNot Nothing Then StopTimers(current) : current.Dispose()
+                       For Each f In Shown().Where(Function(d) d.Text <> EndingNotice)
                            If f.Modal Then f.Close() Else f.Hide()
                        Next
                        GetType(LauncherDialog).GetField("DownloadEvent", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
@@ -65,13 +66,12 @@ Public Class UiThread
                    End Function)
     End Function
 
-    ' mainform's designer disposes not its timers, so a form that a test leaves is stopped here
-    Public Sub Retire(form As mainform)
+    ' mainform's designer disposes not its timers: those of a form that a test leaves are stopped here
+    Public Sub StopTimers(form As mainform)
         Run(Sub()
                 For Each t In {form.tmr, form.Timer1, form.Timer2, form.Timer3}
                     t.Dispose()
                 Next
-                form.Dispose()
             End Sub)
     End Sub
 

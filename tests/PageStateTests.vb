@@ -63,7 +63,7 @@ Public Class PageStateTests
         Assert.False(Ui.Run(Function() form.Visible OrElse form.tmr.Enabled))
         Ui.Answer("KONEKSI KE DATA CENTER KURANG BAIK", "OK")
         Ui.WaitFor(Function() form.TextBox6.Text = "Halaman Login System UKS")
-        Ui.Retire(form)
+        Ui.StopTimers(form)
     End Sub
 
     <Fact>
@@ -86,18 +86,15 @@ Public Class PageStateTests
 
     <Fact>
     Public Sub Server_switch_asks_then_turns_the_server_off()
-        Dim own As New UiThread(), ownServer As New CbtServer()
-        Dim form = own.Run(Function()
-                               Dim f As New mainform()
-                               f.SaveDataToEncryptedLog(ownServer.Token)
-                               f.Show()
-                               Return f
-                           End Function)
+        Dim ownServer As New CbtServer()
+        Dim form = Ui.Open(ownServer)
         ownServer.Seat("title=Administrator|Y|ADMIN|05.0717|pg|")
-        own.WaitFor(Function() form.Button1.Visible)
-        own.Post(Sub() form.Button1.PerformClick())
-        own.Answer("Proses Kontrol PC Client", "Yes")
+        Ui.WaitFor(Function() form.Button1.Visible)
+        Ui.Post(Sub() form.Button1.PerformClick())
+        Ui.Answer("Proses Kontrol PC Client", "Yes")
         Assert.True(ownServer.Process.WaitForExit(20000))
-        own.Retire(form)
+        ' The notice that follows stays up: its answer ends the program (End)
+        Ui.WaitFor(Function() Ui.Shown().Any(Function(f) f.Text = Ui.EndingNotice))
+        Ui.StopTimers(form)
     End Sub
 End Class
