@@ -135,4 +135,12 @@ End Class
 Public Module Harness
     Public ReadOnly Ui As New UiThread()
     Public ReadOnly Server As New CbtServer()
+
+    ' A new mainform on the seat's page of that title
+    Public Function OnPage(title As String) As mainform
+        Dim form = Ui.Open(Server)
+        Server.Seat("title=" & Uri.EscapeDataString(title))
+        Ui.WaitFor(Function() form.GeckoWebBrowser1.DocumentTitle = title)
+        Return form
+    End Function
 End Module

@@ -4,13 +4,6 @@ Imports System.IO
 <Collection("ui")>
 Public Class PageStateTests
 
-    Private Shared Function OnPage(title As String) As mainform
-        Dim form = Ui.Open(Server)
-        Server.Seat("title=" & Uri.EscapeDataString(title))
-        Ui.WaitFor(Function() form.GeckoWebBrowser1.DocumentTitle = title)
-        Return form
-    End Function
-
     <Fact>
     Public Sub Login_page_shows_the_bottom_bar_without_a_lock()
         Dim form = Ui.Open(Server)

@@ -4,13 +4,6 @@ Imports System.IO
 <Collection("ui")>
 Public Class WindowsPartsTests
 
-    Private Shared Function OnPage(title As String) As mainform
-        Dim form = Ui.Open(Server)
-        Server.Seat("title=" & Uri.EscapeDataString(title))
-        Ui.WaitFor(Function() form.GeckoWebBrowser1.DocumentTitle = title)
-        Return form
-    End Function
-
     ' A program of that name: a copy of sleep
     Private Shared Function Running(name As String) As Process
         Dim program = Path.Combine(Directory.CreateDirectory(Path.Combine(CbtServer.Folder, Guid.NewGuid().ToString("N"))).FullName, name)
