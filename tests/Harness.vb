@@ -56,6 +56,7 @@ Public Class UiThread
                        For Each f In Shown().Where(Function(d) d.Text <> EndingNotice)
                            If f.Modal Then f.Close() Else f.Hide()
                        Next
+                       ' LauncherDialog's shared Download event still holds the handlers of the forms left before
                        GetType(LauncherDialog).GetField("DownloadEvent", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
                        Dim form = Global.ByNorlenoSync.My.MyProject.Forms.mainform
                        File.Delete("ak.log")
