@@ -431,7 +431,7 @@ Partial Public Class mainform
         ofd.RestoreDirectory = True
         ofd.FileName = e.Filename
 
-        ofd.ShowDialog()
+        If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim source = IOService.CreateNsIUri(e.Url)
         Dim target = IOService.CreateNsIUri(New Uri(ofd.FileName).AbsoluteUri)
         Dim name As nsAString = New nsAString(IO.Path.GetFileName(ofd.FileName))
@@ -747,8 +747,8 @@ Partial Public Class mainform
         ' Meminta konfirmasi password
         Dim password As String = InputBox("Masukkan password untuk melanjutkan:", "Konfirmasi")
         Me.Hide()
-        ' Memeriksa password
-        If password = "aksoftware" Then
+        ' Memeriksa password dengan ResetPassword di ByNorlenoSync.exe.config (tanpa setting: selalu salah)
+        If password.Equals(System.Configuration.ConfigurationManager.AppSettings("ResetPassword")) Then
             ' Menampilkan box pilihan ya atau tidak
             Dim result As MsgBoxResult = MsgBox("Apakah Anda yakin ingin melanjutkan?", MsgBoxStyle.YesNo, "Konfirmasi")
             If result = MsgBoxResult.Yes Then

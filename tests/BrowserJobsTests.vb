@@ -31,6 +31,29 @@ Public Class BrowserJobsTests
     End Sub
 
     <Fact>
+    Public Sub Reset_takes_the_password_of_the_setting_and_deletes_ak_log()
+        ' The runner's process has its own config file: ResetPassword is added to the configuration that Mono has loaded (read once) from it
+        Dim loaded = Configuration.ConfigurationManager.AppSettings
+        Dim system = GetType(Configuration.ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        CType(system.GetType().GetField("cfg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(system), Configuration.Configuration).AppSettings.Settings.Add("ResetPassword", "rahasia")
+        Dim form = Ui.Open(Server)
+        Ui.WaitFor(Function() form.Button2.Visible)
+        Dim reset = Sub(password As String)
+                        Ui.Post(Sub() form.Button2.PerformClick())
+                        Ui.WaitFor(Function() Ui.Shown().Any(Function(f) f.Text = "Konfirmasi" AndAlso f.Controls.OfType(Of TextBox).Any()))
+                        Ui.Run(Sub() Ui.Shown().First(Function(f) f.Text = "Konfirmasi").Controls.OfType(Of TextBox).First().Text = password)
+                        Ui.Answer("Konfirmasi", "OK")
+                    End Sub
+        reset("aksoftware")
+        Ui.Answer("Error", "OK")
+        Ui.WaitFor(Function() form.Visible)
+        Assert.True(File.Exists("ak.log"))
+        reset("rahasia")
+        Ui.Answer("Konfirmasi", "Yes")
+        Ui.WaitFor(Function() Not File.Exists("ak.log") AndAlso Global.ByNorlenoSync.My.MyProject.Forms.awal.Visible)
+    End Sub
+
+    <Fact>
     Public Sub Page_title_fills_the_fields_and_shows_progress_while_loading()
         Dim form = Ui.Open(Server)
         Server.Seat("title=Siswa|N|XII-IPA|05.0717|pg|3")

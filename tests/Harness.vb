@@ -83,8 +83,9 @@ Public Class UiThread
 
     ' Answers a modal dialog of this thread: clicks its button
     Public Sub Answer(dialogTitle As String, button As String)
-        WaitFor(Function() Shown().Any(Function(f) f.Text = dialogTitle))
-        Run(Sub() Shown().First(Function(f) f.Text = dialogTitle).Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick())
+        Dim buttons = Function() Shown().Where(Function(f) f.Text = dialogTitle).SelectMany(Function(f) f.Controls.OfType(Of Button)()).Where(Function(b) b.Text = button)
+        WaitFor(Function() buttons().Any())
+        Run(Sub() buttons().First().PerformClick())
     End Sub
 End Class
 
