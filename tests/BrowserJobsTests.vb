@@ -38,10 +38,11 @@ Public Class BrowserJobsTests
         CType(system.GetType().GetField("cfg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(system), Configuration.Configuration).AppSettings.Settings.Add("ResetPassword", "rahasia")
         Dim form = Ui.Open(Server)
         Ui.WaitFor(Function() form.Button2.Visible)
+        Dim passwordBoxes = Function() Ui.Shown().Where(Function(f) f.Text = "Konfirmasi").SelectMany(Function(f) f.Controls.OfType(Of TextBox)())
         Dim reset = Sub(password As String)
                         Ui.Post(Sub() form.Button2.PerformClick())
-                        Ui.WaitFor(Function() Ui.Shown().Any(Function(f) f.Text = "Konfirmasi" AndAlso f.Controls.OfType(Of TextBox).Any()))
-                        Ui.Run(Sub() Ui.Shown().First(Function(f) f.Text = "Konfirmasi").Controls.OfType(Of TextBox).First().Text = password)
+                        Ui.WaitFor(Function() passwordBoxes().Any())
+                        Ui.Run(Sub() passwordBoxes().First().Text = password)
                         Ui.Answer("Konfirmasi", "OK")
                     End Sub
         reset("aksoftware")
