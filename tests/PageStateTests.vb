@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Jobs 3 to 8, 11 and 12: what the page title makes the window show, lock and do.
+' What the page title makes the window show, lock and do.
 <Collection("ui")>
 Public Class PageStateTests
 

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Jobs 4, 13, 14 and 18 through the stand-ins of user32, taskkill and Scripting.FileSystemObject.
+' The program's Windows parts, through the stand-ins of user32, taskkill and Scripting.FileSystemObject.
 <Collection("ui")>
 Public Class WindowsPartsTests
 
