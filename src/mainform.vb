@@ -419,33 +419,33 @@ Partial Public Class mainform
     Private myStream As System.IO.Stream
     Private Sub LauncherDialog_Download(ByVal sender As Object, ByVal e As LauncherDialogEvent)
         On Error Resume Next
-        Dim ini = Xpcom.CreateInstance(Of Gecko.nsILocalFile)("@mozilla.org/file/local;1")
-        Using a As New nsAString(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\temp.tmp")
-            ini.InitWithPath(a)
+        Dim tempFile = Xpcom.CreateInstance(Of Gecko.nsILocalFile)("@mozilla.org/file/local;1")
+        Using tempPath As New nsAString(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\temp.tmp")
+            tempFile.InitWithPath(tempPath)
         End Using
 
-        Dim ofd = New SaveFileDialog()
+        Dim saveDialog = New SaveFileDialog()
 
-        ofd.Filter = "All files (*.*)|*.*"
-        ofd.FilterIndex = 2
-        ofd.RestoreDirectory = True
-        ofd.FileName = e.Filename
+        saveDialog.Filter = "All files (*.*)|*.*"
+        saveDialog.FilterIndex = 2
+        saveDialog.RestoreDirectory = True
+        saveDialog.FileName = e.Filename
 
-        If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
+        If saveDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim source = IOService.CreateNsIUri(e.Url)
-        Dim target = IOService.CreateNsIUri(New Uri(ofd.FileName).AbsoluteUri)
-        Dim name As nsAString = New nsAString(IO.Path.GetFileName(ofd.FileName))
-        Dim perist = Xpcom.CreateInstance(Of nsIWebBrowserPersist)("@mozilla.org/embedding/browser/nsWebBrowserPersist;1")
+        Dim target = IOService.CreateNsIUri(New Uri(saveDialog.FileName).AbsoluteUri)
+        Dim name As nsAString = New nsAString(IO.Path.GetFileName(saveDialog.FileName))
+        Dim persist = Xpcom.CreateInstance(Of nsIWebBrowserPersist)("@mozilla.org/embedding/browser/nsWebBrowserPersist;1")
 
         Dim DownloadMan As nsIDownloadManager
         DownloadMan = Nothing
         DownloadMan = Xpcom.CreateInstance(Of nsIDownloadManager)("@mozilla.org/download-manager;1")
 
-        Dim dl = DownloadMan.AddDownload(0, source, target, name, e.Mime, 0, Nothing, perist, False)
+        Dim dl = DownloadMan.AddDownload(0, source, target, name, e.Mime, 0, Nothing, persist, False)
         If dl IsNot Nothing Then
-            perist.SetPersistFlagsAttribute(16418UI)
-            perist.SetProgressListenerAttribute(dl)
-            perist.SaveURI(source, Nothing, Nothing, Nothing, Nothing, target, Nothing)
+            persist.SetPersistFlagsAttribute(16418UI)
+            persist.SetProgressListenerAttribute(dl)
+            persist.SaveURI(source, Nothing, Nothing, Nothing, Nothing, target, Nothing)
         End If
         myStream.Close()
 
