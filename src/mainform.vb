@@ -165,12 +165,11 @@ Partial Public Class mainform
             ' Mengambil data sesuai indeks yang telah ditentukan
             Dim data1 As String = If(dataArray.Length > 1, dataArray(0), String.Empty)
             Dim data2 As String = dataArray1(0)
-            Dim datagg As String = dataArray1(1)
-            Dim datanih As String = datagg.Replace("#aks", "")
+            Dim serverAddress As String = dataArray1(1).Replace("#aks", "")
 
 
             ' Menentukan nilai TextBox5
-            TextBox5.Text = "http://" & datanih
+            TextBox5.Text = "http://" & serverAddress
         End If
     End Sub
 
