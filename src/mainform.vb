@@ -19,12 +19,7 @@ Partial Public Class mainform
 
     Public Function getMacAddress()
         Dim adapter() As System.Net.NetworkInformation.NetworkInterface = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces
-        Dim MacAddress As String
-
-        MacAddress = adapter(0).GetPhysicalAddress.ToString
-
-
-        Return MacAddress
+        Return adapter(0).GetPhysicalAddress.ToString
     End Function
     Private mPingAddresses As List(Of String)
     Private ipAddress As System.Net.IPAddress = System.Net.Dns.Resolve(System.Net.Dns.GetHostName).AddressList(0)
@@ -215,8 +210,7 @@ Partial Public Class mainform
     Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
         On Error Resume Next
         TextBox8.Text = GeckoWebBrowser1.DocumentTitle
-        Dim teks As String = TextBox8.Text
-        hasilnya = Split(teks, "|")
+        hasilnya = Split(TextBox8.Text, "|")
         TextBox6.Text = Trim(hasilnya(0))
         TextBox9.Text = hasilnya(1)
         TextBox10.Text = hasilnya(2)
@@ -334,8 +328,7 @@ Partial Public Class mainform
     End Sub
     Private Sub TextBox8_TextChanged(sender As Object, e As EventArgs) Handles TextBox8.TextChanged
         On Error Resume Next
-        Dim teks As String = TextBox8.Text
-        hasilnya = Split(teks, "|")
+        hasilnya = Split(TextBox8.Text, "|")
         If hasilnya(5) = "" Or hasilnya(4) = "" Then
             TextBox13.Text = ""
             TextBox14.Text = ""
@@ -410,8 +403,7 @@ Partial Public Class mainform
     End Class
 
     Public Function PromptServiceCreator() 'override componentfactory
-        Dim ps As New NoPromptService()
-        Return ps
+        Return New NoPromptService()
     End Function
 
     Dim DownloadMan As Gecko.nsIDownloadManager = Nothing
@@ -437,7 +429,6 @@ Partial Public Class mainform
         Dim persist = Xpcom.CreateInstance(Of nsIWebBrowserPersist)("@mozilla.org/embedding/browser/nsWebBrowserPersist;1")
 
         Dim DownloadMan As nsIDownloadManager
-        DownloadMan = Nothing
         DownloadMan = Xpcom.CreateInstance(Of nsIDownloadManager)("@mozilla.org/download-manager;1")
 
         Dim dl = DownloadMan.AddDownload(0, source, target, name, e.Mime, 0, Nothing, persist, False)
@@ -494,8 +485,7 @@ Partial Public Class mainform
         Next
         TextBox1.Text = GeckoWebBrowser1.Url.ToString
         TextBox8.Text = GeckoWebBrowser1.DocumentTitle
-        Dim teks As String = TextBox8.Text
-        hasilnya = Split(teks, "|")
+        hasilnya = Split(TextBox8.Text, "|")
         TextBox6.Text = hasilnya(0)
         TextBox9.Text = hasilnya(1)
         TextBox10.Text = hasilnya(2)
@@ -637,8 +627,7 @@ Partial Public Class mainform
             Next
         End If
         TextBox8.Text = GeckoWebBrowser1.DocumentTitle
-        Dim teks As String = TextBox8.Text
-        hasilnya = Split(teks, "|")
+        hasilnya = Split(TextBox8.Text, "|")
         TextBox6.Text = hasilnya(0)
         TextBox9.Text = hasilnya(1)
         TextBox10.Text = hasilnya(2)
